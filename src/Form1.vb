@@ -1,0 +1,78 @@
+Public Class Form1
+    Private Sub OpenToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OpenToolStripMenuItem.Click
+        If (OpenFileDialog1.ShowDialog() <> DialogResult.OK) Then
+            Exit Sub
+        End If
+        Dim thePath As String
+        thePath = OpenFileDialog1.FileName
+        ' The system ANSI code page is used for both open and save, so files round-trip unchanged.
+        TextBox1.Text = My.Computer.FileSystem.ReadAllText(thePath, System.Text.Encoding.Default)
+        TextBox1.Refresh()
+    End Sub
+
+    Private Sub SaveToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveToolStripMenuItem.Click
+        If (SaveFileDialog1.ShowDialog() <> DialogResult.OK) Then
+            Exit Sub
+        End If
+        Dim thePath As String
+        thePath = SaveFileDialog1.FileName
+        My.Computer.FileSystem.WriteAllText(thePath, TextBox1.Text, False, System.Text.Encoding.Default)
+        MsgBox("File " & thePath & " is saved")
+    End Sub
+
+    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        TextBox1.Size = Size()
+        ' Removes a result left from an earlier session so it is not shown as new output.
+        If (My.Computer.FileSystem.FileExists("outxxx.txt")) Then
+            My.Computer.FileSystem.DeleteFile("outxxx.txt")
+        End If
+    End Sub
+
+    Private Sub Form1_Resize(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Resize
+        TextBox1.Size = Size()
+    End Sub
+
+    Private Sub SyllableSegmentToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SyllableSegmentToolStripMenuItem.Click
+        ' Run treats anything but Word Segment as syllable mode, so exactly one option stays
+        ' checked.
+        SyllableSegmentToolStripMenuItem.Checked = True
+        WordSegmentToolStripMenuItem.Checked = False
+
+    End Sub
+
+    Private Sub WordSegmentToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles WordSegmentToolStripMenuItem.Click
+        WordSegmentToolStripMenuItem.Checked = True
+        SyllableSegmentToolStripMenuItem.Checked = False
+
+    End Sub
+
+    Private Sub RunToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RunToolStripMenuItem.Click
+        Dim startupDir As String = Application.StartupPath
+        Dim proc As Process
+        If (WordSegmentToolStripMenuItem.Checked) Then
+            ' This segments the file last opened, not the text box, so unsaved edits are ignored;
+            ' quotes keep paths with spaces whole.
+            proc = Process.Start("ThaiSeg.exe", """" & OpenFileDialog1.FileName & """" & " outxxx.txt /w /vb")
+
+            ' Blocks the form until ThaiSeg.exe exits, so the output file is complete before it is
+            ' read.
+            proc.WaitForExit()
+        Else
+            proc = Process.Start("ThaiSeg.exe", """" & OpenFileDialog1.FileName & """" & " outxxx.txt /s /vb")
+            proc.WaitForExit()
+        End If
+
+        ' The output is read from the startup folder, while ThaiSeg.exe gets the relative name
+        ' outxxx.txt, so the current directory must be the startup folder.
+        TextBox1.Text = My.Computer.FileSystem.ReadAllText(startupDir & "\outxxx.txt", System.Text.Encoding.Default)
+        TextBox1.Refresh()
+    End Sub
+
+    Private Sub ExitToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExitToolStripMenuItem1.Click
+        End
+    End Sub
+
+    Private Sub ExitToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExitToolStripMenuItem.Click
+        End
+    End Sub
+End Class
