@@ -1,0 +1,98 @@
+' The window's jobs, through Form1's own menu items. A modal dialog is answered by a timer
+' started before the click (see ../shared/machine.md).
+Public Class Form1Tests
+    Private ReadOnly form As New WindowsApplication1.Form1()
+
+    ' Clicks a menu item, answering every dialog that it opens by its OK or its Cancel button,
+    ' and returns how many dialogs were answered.
+    Private Function ClickAnswering(ByVal item As ToolStripItem, ByVal accept As Boolean) As Integer
+        Dim answered As Integer = 0
+        Dim timer As New Timer() With {.Interval = 300}
+        AddHandler timer.Tick, Sub()
+                                   If Application.OpenForms.Count = 0 Then Return
+                                   Dim top As Form = Application.OpenForms(Application.OpenForms.Count - 1)
+                                   If top Is form Then Return
+                                   answered += 1
+                                   If accept Then top.AcceptButton.PerformClick() Else top.CancelButton.PerformClick()
+                               End Sub
+        timer.Start()
+        item.PerformClick()
+        timer.Dispose()
+        Return answered
+    End Function
+
+    Private Function WriteInput(ByVal text As String) As String
+        Dim path As String = IO.Path.GetTempFileName()
+        File.WriteAllText(path, text, Encoding.Default)
+        Return path
+    End Function
+
+    Private Sub Open(ByVal path As String)
+        form.OpenFileDialog1.FileName = path
+        ClickAnswering(form.OpenToolStripMenuItem, True)
+    End Sub
+
+    <Fact>
+    Public Sub StartRemovesLeftoverOutputAndTextBoxFollowsTheWindow()
+        File.WriteAllText("outxxx.txt", "old")
+        form.Show()
+        Assert.False(File.Exists("outxxx.txt"))
+        Assert.Equal(form.Size, form.TextBox1.Size)
+        form.Size = New Drawing.Size(500, 300)
+        Assert.Equal(form.Size, form.TextBox1.Size)
+    End Sub
+
+    <Fact>
+    Public Sub OpenShowsTheFileText()
+        Dim text As String = "Thai text" & vbCrLf & "ภาษาไทย"
+        Open(WriteInput(text))
+        Assert.Equal(text, form.TextBox1.Text)
+    End Sub
+
+    <Fact>
+    Public Sub SaveWritesTheBoxAndSaysSo()
+        Dim path As String = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString() & ".txt")
+        form.TextBox1.Text = "ภาษาไทย" & vbCrLf & "saved"
+        form.SaveFileDialog1.FileName = path
+        Assert.Equal(2, ClickAnswering(form.SaveToolStripMenuItem, True))
+        Assert.Equal(form.TextBox1.Text, File.ReadAllText(path, Encoding.Default))
+    End Sub
+
+    <Fact>
+    Public Sub CancelOfOpenOrSaveChangesNothing()
+        Dim path As String = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString() & ".txt")
+        form.TextBox1.Text = "unchanged"
+        form.OpenFileDialog1.FileName = WriteInput("other")
+        ClickAnswering(form.OpenToolStripMenuItem, False)
+        form.SaveFileDialog1.FileName = path
+        Assert.Equal(1, ClickAnswering(form.SaveToolStripMenuItem, False))
+        Assert.Equal("unchanged", form.TextBox1.Text)
+        Assert.False(File.Exists(path))
+    End Sub
+
+    <Fact>
+    Public Sub OptionKeepsExactlyOneModeChecked()
+        Assert.True(form.WordSegmentToolStripMenuItem.Checked)
+        form.SyllableSegmentToolStripMenuItem.PerformClick()
+        Assert.True(form.SyllableSegmentToolStripMenuItem.Checked)
+        Assert.False(form.WordSegmentToolStripMenuItem.Checked)
+        form.WordSegmentToolStripMenuItem.PerformClick()
+        Assert.True(form.WordSegmentToolStripMenuItem.Checked)
+        Assert.False(form.SyllableSegmentToolStripMenuItem.Checked)
+    End Sub
+
+    <Fact>
+    Public Sub RunInWordModeShowsWords()
+        Open(WriteInput("ภาษาไทย" & vbCrLf & "เป็นภาษาที่สวยงาม"))
+        form.RunToolStripMenuItem.PerformClick()
+        Assert.Equal("ภาษา|ไทย" & vbCrLf & "เป็น|ภาษา|ที่|สวย|งาม", form.TextBox1.Text)
+    End Sub
+
+    <Fact>
+    Public Sub RunInSyllableModeShowsSyllables()
+        Open(WriteInput("ภาษาไทย" & vbCrLf & "เป็นภาษาที่สวยงาม"))
+        form.SyllableSegmentToolStripMenuItem.PerformClick()
+        form.RunToolStripMenuItem.PerformClick()
+        Assert.Equal("ภา|ษา|ไทย" & vbCrLf & "เป็น|ภา|ษา|ที่|สวย|งาม", form.TextBox1.Text)
+    End Sub
+End Class
