@@ -21,7 +21,7 @@ Public Class Form1
     End Sub
 
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        TextBox1.Size = Size()
+        TextBox1.Size = ClientSize - New System.Drawing.Size(TextBox1.Location)
         ' Removes a result left from an earlier session so it is not shown as new output.
         If (My.Computer.FileSystem.FileExists("outxxx.txt")) Then
             My.Computer.FileSystem.DeleteFile("outxxx.txt")
@@ -29,7 +29,7 @@ Public Class Form1
     End Sub
 
     Private Sub Form1_Resize(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Resize
-        TextBox1.Size = Size()
+        TextBox1.Size = ClientSize - New System.Drawing.Size(TextBox1.Location)
     End Sub
 
     Private Sub SyllableSegmentToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SyllableSegmentToolStripMenuItem.Click

@@ -37,9 +37,9 @@ Public Class Form1Tests
         File.WriteAllText("outxxx.txt", "old")
         form.Show()
         Assert.False(File.Exists("outxxx.txt"))
-        Assert.Equal(form.Size, form.TextBox1.Size)
+        Assert.Equal(form.ClientSize, New Drawing.Size(form.TextBox1.Right, form.TextBox1.Bottom))
         form.Size = New Drawing.Size(500, 300)
-        Assert.Equal(form.Size, form.TextBox1.Size)
+        Assert.Equal(form.ClientSize, New Drawing.Size(form.TextBox1.Right, form.TextBox1.Bottom))
     End Sub
 
     <Fact>
