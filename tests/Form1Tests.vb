@@ -2,6 +2,9 @@
 ' started before the click (see ../shared/machine.md).
 Public Class Form1Tests
     Private ReadOnly form As New WindowsApplication1.Form1()
+    ' A folder of the test's own: under Mono, a dialog answered while it still lists a large
+    ' folder such as the temp folder can deadlock.
+    Private ReadOnly folder As String = Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString())).FullName
 
     ' Clicks a menu item, answering every dialog that it opens by its OK or its Cancel button,
     ' and returns how many dialogs were answered.
@@ -22,7 +25,7 @@ Public Class Form1Tests
     End Function
 
     Private Function WriteInput(ByVal text As String) As String
-        Dim path As String = IO.Path.GetTempFileName()
+        Dim path As String = IO.Path.Combine(folder, "input.txt")
         File.WriteAllText(path, text, Encoding.Default)
         Return path
     End Function
@@ -51,7 +54,7 @@ Public Class Form1Tests
 
     <Fact>
     Public Sub SaveWritesTheBoxAndSaysSo()
-        Dim path As String = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString() & ".txt")
+        Dim path As String = IO.Path.Combine(folder, "saved.txt")
         form.TextBox1.Text = "ภาษาไทย" & vbCrLf & "saved"
         form.SaveFileDialog1.FileName = path
         Assert.Equal(2, ClickAnswering(form.SaveToolStripMenuItem, True))
@@ -60,7 +63,7 @@ Public Class Form1Tests
 
     <Fact>
     Public Sub CancelOfOpenOrSaveChangesNothing()
-        Dim path As String = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString() & ".txt")
+        Dim path As String = IO.Path.Combine(folder, "saved.txt")
         form.TextBox1.Text = "unchanged"
         form.OpenFileDialog1.FileName = WriteInput("other")
         ClickAnswering(form.OpenToolStripMenuItem, False)
