@@ -52,18 +52,17 @@ Public Class Form1
         If (WordSegmentToolStripMenuItem.Checked) Then
             ' This segments the file last opened, not the text box, so unsaved edits are ignored;
             ' quotes keep paths with spaces whole.
-            proc = Process.Start("ThaiSeg.exe", """" & OpenFileDialog1.FileName & """" & " outxxx.txt /w /vb")
+            proc = Process.Start(startupDir & "\ThaiSeg.exe", """" & OpenFileDialog1.FileName & """" & " """ & startupDir & "\outxxx.txt"" /w /vb")
 
             ' Blocks the form until ThaiSeg.exe exits, so the output file is complete before it is
             ' read.
             proc.WaitForExit()
         Else
-            proc = Process.Start("ThaiSeg.exe", """" & OpenFileDialog1.FileName & """" & " outxxx.txt /s /vb")
+            proc = Process.Start(startupDir & "\ThaiSeg.exe", """" & OpenFileDialog1.FileName & """" & " """ & startupDir & "\outxxx.txt"" /s /vb")
             proc.WaitForExit()
         End If
 
-        ' The output is read from the startup folder, while ThaiSeg.exe gets the relative name
-        ' outxxx.txt, so the current directory must be the startup folder.
+        ' ThaiSeg.exe and its output are in the startup folder, whatever the current directory.
         TextBox1.Text = My.Computer.FileSystem.ReadAllText(startupDir & "\outxxx.txt", System.Text.Encoding.Default)
         TextBox1.Refresh()
     End Sub

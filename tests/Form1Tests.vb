@@ -87,7 +87,14 @@ Public Class Form1Tests
     <Fact>
     Public Sub RunInWordModeShowsWords()
         Open(WriteInput("ภาษาไทย" & vbCrLf & "เป็นภาษาที่สวยงาม"))
-        form.RunToolStripMenuItem.PerformClick()
+        ' The open dialog may leave the current directory at the opened file's folder.
+        Dim startDir As String = Directory.GetCurrentDirectory()
+        Directory.SetCurrentDirectory(folder)
+        Try
+            form.RunToolStripMenuItem.PerformClick()
+        Finally
+            Directory.SetCurrentDirectory(startDir)
+        End Try
         Assert.Equal("ภาษา|ไทย" & vbCrLf & "เป็น|ภาษา|ที่|สวย|งาม", form.TextBox1.Text)
     End Sub
 
