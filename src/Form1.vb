@@ -49,6 +49,10 @@ Public Class Form1
     Private Sub RunToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RunToolStripMenuItem.Click
         Dim startupDir As String = Application.StartupPath
         Dim proc As Process
+        If (Not My.Computer.FileSystem.FileExists(OpenFileDialog1.FileName)) Then
+            MsgBox("Open a file first")
+            Exit Sub
+        End If
         If (WordSegmentToolStripMenuItem.Checked) Then
             ' This segments the file last opened, not the text box, so unsaved edits are ignored;
             ' quotes keep paths with spaces whole.

@@ -100,6 +100,9 @@ Public Class Form1Tests
 
     <Fact>
     Public Sub RunInSyllableModeShowsSyllables()
+        form.TextBox1.Text = "unchanged"
+        Assert.Equal(1, ClickAnswering(form.RunToolStripMenuItem, True))
+        Assert.Equal("unchanged", form.TextBox1.Text)
         Open(WriteInput("ภาษาไทย" & vbCrLf & "เป็นภาษาที่สวยงาม"))
         form.SyllableSegmentToolStripMenuItem.PerformClick()
         form.RunToolStripMenuItem.PerformClick()
