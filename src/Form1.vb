@@ -65,6 +65,7 @@ Public Class Form1
             proc = Process.Start(startupDir & "\ThaiSeg.exe", """" & OpenFileDialog1.FileName & """" & " """ & startupDir & "\outxxx.txt"" /s /vb")
             proc.WaitForExit()
         End If
+        proc.Dispose()
 
         ' ThaiSeg.exe and its output are in the startup folder, whatever the current directory.
         TextBox1.Text = My.Computer.FileSystem.ReadAllText(startupDir & "\outxxx.txt", System.Text.Encoding.Default)
